@@ -375,7 +375,7 @@ Friend Class FenPrincipal
 
     End Sub
 
-    Private Sub LitScores()
+    Public Sub LitScores()
 
         Dim ValInit() As String
         ' Each score line is comma separated. Field 0 is the "LxH" key (for example "4x5"), field
