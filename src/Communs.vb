@@ -103,8 +103,11 @@ Module Communs
         Dim LigneEntree As String()
         For i As Integer = 0 To ParamInit.Length - 1
             LigneEntree = Split(ParamInit(i), vbTab)
-            ' The default in field 2 is copied into the current value field of every line.
-            ParamInit(i) = LigneEntree(0) + vbTab + LigneEntree(2) + vbTab + LigneEntree(2) + vbTab + LigneEntree(3)
+            ' The default in field 2 is copied into the current value field of every line that
+            ' has its four fields; a blank line, such as a trailing newline leaves, stays as it is.
+            If LigneEntree.Length > 3 Then
+                ParamInit(i) = LigneEntree(0) + vbTab + LigneEntree(2) + vbTab + LigneEntree(2) + vbTab + LigneEntree(3)
+            End If
         Next
         SauveIni()
     End Sub

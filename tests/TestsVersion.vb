@@ -29,6 +29,8 @@ Public Class TestsVersion
         Principal.BtnVersion.PerformClick()
         Assert.False(Principal.ToolTip.Active)
         Principal.Close()
+        ' une ligne vide en fin de fichier, comme la laisse un saut de ligne final
+        My.Computer.FileSystem.WriteAllText("MemoPat.ini", vbCrLf, True, Text.Encoding.UTF7)
 
         Dim Ouverte As Boolean, Bulles As Boolean = True, Lignes As String() = Nothing
         Repondre(Sub(Modale)
@@ -43,7 +45,8 @@ Public Class TestsVersion
 
         Assert.True(Ouverte)
         Assert.False(Bulles)
-        Assert.All(Lignes, Sub(Ligne) Assert.Equal(Split(Ligne, vbTab)(2), Split(Ligne, vbTab)(1)))
+        Assert.All(Lignes.Take(Lignes.Length - 1), Sub(Ligne) Assert.Equal(Split(Ligne, vbTab)(2), Split(Ligne, vbTab)(1)))
+        Assert.Equal("", Lignes.Last())
         Assert.True(Principal.ToolTip.Active)
     End Sub
 
