@@ -276,7 +276,9 @@ Friend Class FenPrincipal
 
         ' désactivation du plateau
         For i As Integer = 0 To Grille.Length - 1
-            ' The old squares are released before CreationGrille builds the grid for the new size.
+            ' The old squares and their pictures are released before CreationGrille builds the grid
+            ' for the new size.
+            Grille(i).Image.Dispose()
             Grille(i).Dispose()
             Img(i) = ""
         Next i
