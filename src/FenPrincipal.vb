@@ -41,7 +41,7 @@ Friend Class FenPrincipal
         DureeAff.Value = CInt(LitInit("DureeAff"))
         ' The display time is the track value times 300 ms; for example, 3 gives 900 ms. The
         ' minimum of 1 keeps it at 300 ms or more.
-        FenTableau.Temporisation.Interval = DureeAff.Value * 300
+        FenTableau.Temporisation.Interval = DureeAff.Value * BaseTempo
 
         Dim ValInit() As String
         Dim i As Integer
@@ -434,7 +434,7 @@ Friend Class FenPrincipal
     End Sub
     Private Sub DureeAff_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles DureeAff.Scroll
         EcritInit("DureeAff", DureeAff.Value.ToString)
-        FenTableau.Temporisation.Interval = DureeAff.Value * 300
+        FenTableau.Temporisation.Interval = DureeAff.Value * BaseTempo
     End Sub
 
     Private Sub BtnCouleur_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnCouleur.Click
