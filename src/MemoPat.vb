@@ -38,7 +38,7 @@ Module MemoPat
         ' count and image type. A line whose first field matches Categ must hold all 31 fields.
         Fich = Split(My.Computer.FileSystem.ReadAllText(FichScores), vbNewLine)
 
-        Dim TxtEntrDcs As String = Space(16) + TxtMsg("Temps") + Space(15) + TxtMsg("Cases") + Space(15) + TxtMsg("LblImg") + vbNewLine + vbNewLine
+        Dim TxtScores As String = Space(16) + TxtMsg("Temps") + Space(15) + TxtMsg("Cases") + Space(15) + TxtMsg("LblImg") + vbNewLine + vbNewLine
         Dim LigneEntree As String()
         For i As Integer = 0 To Fich.Length - 1
             LigneEntree = Split(Fich(i), ",")
@@ -47,14 +47,14 @@ Module MemoPat
                     ' A time of "0" marks an empty slot, so nothing is shown for it.
                     If LigneEntree(j * 3 + 1) <> "0" Then
                         ' The cell count is right-aligned in a 21-character column.
-                        TxtEntrDcs += NumScore(j + 1) + AffChrono(CInt(LigneEntree(j * 3 + 1))) + Space(21 - Len(LigneEntree(j * 3 + 2))) + LigneEntree(j * 3 + 2)
-                        TxtEntrDcs += Space(18 - Len(LigneEntree(j * 3 + 2))) + TxtMsg("Img" & LigneEntree(j * 3 + 3)) + vbNewLine
+                        TxtScores += NumScore(j + 1) + AffChrono(CInt(LigneEntree(j * 3 + 1))) + Space(21 - Len(LigneEntree(j * 3 + 2))) + LigneEntree(j * 3 + 2)
+                        TxtScores += Space(18 - Len(LigneEntree(j * 3 + 2))) + TxtMsg("Img" & LigneEntree(j * 3 + 3)) + vbNewLine
                     End If
                 Next
             End If
         Next
 
-        MsgBox(TxtEntrDcs, , Categ + " - " + Titre)
+        MsgBox(TxtScores, , Categ + " - " + Titre)
 
     End Sub
 
